@@ -23,6 +23,10 @@ Public Class Form1Tests
         form.Show()
     End Sub
 
+    Private Sub Click(ByVal name As String)
+        CType(form.Controls(name), Button).PerformClick()
+    End Sub
+
     Private Function Devices() As ComboBox
         Return CType(form.Controls("lstDevices"), ComboBox)
     End Function
@@ -38,5 +42,21 @@ Public Class Form1Tests
         Assert.Equal(1, Devices().SelectedIndex)
         Assert.Equal({"RELAY1 open", "RELAY1 bitmode mask 255 mode 1"}, Log())
         form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RefreshListsABoardAddedSinceAndReopensTheOneLeft()
+        Start("RELAY1")
+        File.WriteAllLines(devicesFile, {"RELAY1", "RELAY2"})
+        Click("Button1")
+        Assert.Equal({"", "RELAY1", "RELAY2"}, Devices().Items.Cast(Of String)())
+        Devices().SelectedIndex = 2
+        Click("cmdOn_Relay_1")
+        File.WriteAllLines(devicesFile, {"RELAY1"})
+        Click("Button1")
+        Click("cmdOn_Relay_2")
+        form.Close()
+        Assert.Equal({"RELAY1 open", "RELAY1 bitmode mask 255 mode 1", "RELAY1 close", "RELAY2 open", "RELAY2 bitmode mask 255 mode 1", "RELAY2 pins 1",
+                      "RELAY2 close", "RELAY1 open", "RELAY1 bitmode mask 255 mode 1", "RELAY1 pins 2", "RELAY1 close"}, Log())
     End Sub
 End Class
