@@ -45,6 +45,7 @@ Public Class Form1
         If FT_Status = 0 Then
 
         Else
+            MsgBox("Failed to set bit-bang mode.")
             Exit Sub
         End If
     End Sub
@@ -78,7 +79,10 @@ Public Class Form1
         ' successful write, so it tracks what the board was last sent.
         If val >= 0 And val <= 15 Then
             FT_Status = FT_Write_Bytes(FT_Handle, val, 1, bytesWritten)
-            If FT_Status <> 0 Then Exit Sub
+            If FT_Status <> 0 Then
+                lblStatus.Text = "Failed to write to device."
+                Exit Sub
+            End If
             currentValue = val
         Else
             lblStatus.Text = "invalid number: " & val & "must be 0-15"
