@@ -16,7 +16,7 @@ Partial Class Form1
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents cmdRefresh As System.Windows.Forms.Button
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
     Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
@@ -46,7 +46,7 @@ Partial Class Form1
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.Button1 = New System.Windows.Forms.Button
+        Me.cmdRefresh = New System.Windows.Forms.Button
         Me.Label1 = New System.Windows.Forms.Label
         Me.PictureBox1 = New System.Windows.Forms.PictureBox
         Me.PictureBox2 = New System.Windows.Forms.PictureBox
@@ -76,13 +76,13 @@ Partial Class Form1
         CType(Me.PictureBox4, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
-        'Button1
+        'cmdRefresh
         '
-        Me.Button1.Location = New System.Drawing.Point(240, 19)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(70, 19)
-        Me.Button1.TabIndex = 0
-        Me.Button1.Text = "Refresh"
+        Me.cmdRefresh.Location = New System.Drawing.Point(240, 19)
+        Me.cmdRefresh.Name = "cmdRefresh"
+        Me.cmdRefresh.Size = New System.Drawing.Size(70, 19)
+        Me.cmdRefresh.TabIndex = 0
+        Me.cmdRefresh.Text = "Refresh"
         '
         'Label1
         '
@@ -315,7 +315,7 @@ Partial Class Form1
         Me.Controls.Add(Me.PictureBox2)
         Me.Controls.Add(Me.PictureBox1)
         Me.Controls.Add(Me.Label1)
-        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.cmdRefresh)
         Me.Name = "Form1"
         Me.Text = "Relay Control Center"
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()

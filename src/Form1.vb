@@ -33,7 +33,7 @@ Public Class Form1
             End If
         End If
     End Sub
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load, Button1.Click
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load, cmdRefresh.Click
         ' Starts at 100 so the first real selection differs from the stored index and is treated
         ' as a change.
         selectedDeviceIdx = 100 ' override the selected device index

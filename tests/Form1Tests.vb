@@ -61,12 +61,12 @@ Public Class Form1Tests
     Public Sub RefreshListsABoardAddedSinceAndReopensTheOneLeft()
         Start("RELAY1")
         File.WriteAllLines(devicesFile, {"RELAY1", "RELAY2"})
-        Click("Button1")
+        Click("cmdRefresh")
         Assert.Equal({"", "RELAY1", "RELAY2"}, Devices().Items.Cast(Of String)())
         Devices().SelectedIndex = 2
         Click("cmdOn_Relay_1")
         File.WriteAllLines(devicesFile, {"RELAY1"})
-        Click("Button1")
+        Click("cmdRefresh")
         Click("cmdOn_Relay_2")
         Assert.Equal({"RELAY1 open", "RELAY1 bitmode mask 255 mode 1", "RELAY1 close", "RELAY2 open", "RELAY2 bitmode mask 255 mode 1", "RELAY2 pins 1",
                       "RELAY2 close", "RELAY1 open", "RELAY1 bitmode mask 255 mode 1", "RELAY1 pins 2"}, Log())
