@@ -145,7 +145,7 @@ Public Class Form1
         End If
         setValue(newValue)
     End Sub
-    Private Sub lstDevices_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstDevices.SelectedIndexChanged
+    Private Sub lstDevices_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstDevices.SelectedIndexChanged
         selectDevice(lstDevices.SelectedIndex)
     End Sub
 
