@@ -52,7 +52,6 @@ Public Class Form1
     Private Sub cycle()
         ' cycles through all relay combinations, then switches them off
         Dim i As Integer
-        Dim s As String = "0"
         Dim bytesWritten As Integer
 
         ' Steps through all 16 relay combinations, 250 ms each, then switches every relay off.
