@@ -79,21 +79,21 @@ int FT_ListDevices(void *arg1, void *arg2, uint32_t flags)
     return FT_OK;
 }
 
-int FT_OpenEx(void *arg1, uint32_t flags, void **handle)
+int FT_OpenEx(const char *serial, uint32_t flags, void **handle)
 {
     char serials[MAX_DEVICES][16];
     int count = read_devices(serials), i;
     if (flags != FT_OPEN_BY_SERIAL_NUMBER) return FT_INVALID_PARAMETER;
-    for (i = 0; i < count && strcmp(serials[i], arg1); i++) {}
+    for (i = 0; i < count && strcmp(serials[i], serial); i++) {}
     if (i == count) return FT_DEVICE_NOT_FOUND;
     board *free_slot = NULL;
     for (i = 0; i < MAX_DEVICES; i++) {
-        if (boards[i].open && !strcmp(boards[i].serial, arg1)) return FT_DEVICE_NOT_OPENED;
+        if (boards[i].open && !strcmp(boards[i].serial, serial)) return FT_DEVICE_NOT_OPENED;
         if (!boards[i].open && !free_slot) free_slot = &boards[i];
     }
     if (!free_slot) return FT_DEVICE_NOT_OPENED;
     memset(free_slot, 0, sizeof *free_slot);
-    snprintf(free_slot->serial, 16, "%.15s", (const char *)arg1);
+    snprintf(free_slot->serial, 16, "%.15s", serial);
     free_slot->open = 1;
     *handle = free_slot;
     report(free_slot, "open");
